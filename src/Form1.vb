@@ -202,7 +202,7 @@ Public Class Form1
             '改行とカンマで分割して、配列に格納する
             Dim buffer As String = stString.Replace(vbCr, "")
             Dim stRecord As String() = buffer.Split(vbLf)
-            Dim arrayShift932Gaiji(stRecord.Length - 1 - 1) As Shift932Gaiji
+            ReDim arrayShift932Gaiji(stRecord.Length - 1 - 1)
 
             For cnt = 0 To stRecord.Length - 1 - 1
                 '分割する
@@ -1212,7 +1212,7 @@ Public Class Form1
             Dim strUCS1 = TextElementToUCS(strU1)
             Dim UCS = Convert.ToInt32(strUCS1, 16)
             If UCS >= Convert.ToInt32("3042", 16) AndAlso UCS <= Convert.ToInt32("3093", 16) Then
-                Dim stKana = tbOnka.Text.Substring(0, 1)
+                Dim stKana = strU1
                 Dim str As String() = HentaiganaOnkaToUCS(stKana).Split("/")
                 For i = 0 To str.Length - 2
                     Dim strOnkaChar = UCSToString6(str(i).Substring(2))
