@@ -8,7 +8,6 @@ Imports System.Text
 Public Class MainWindowTests
 
     Private Shared ReadOnly Sample As String = "A" & ChrW(&HE000) & ChrW(&HE001) & ChrW(&HE002) & ChrW(&HE003) & ChrW(&HE004) & ChrW(&HE005) & "漢"
-    Private Shared ReadOnly Kuzu As String = "葛" & Char.ConvertFromUtf32(&HE0102)
     Private Shared ReadOnly Tsuji As String = "辻" & Char.ConvertFromUtf32(&HE0102)
 
     <Fact>

@@ -6,7 +6,6 @@ Imports System.Text
 ''' </summary>
 Public Class OutsideControlsTests
 
-    Private Shared ReadOnly Kuzu As String = "葛" & Char.ConvertFromUtf32(&HE0102)
     Private Shared ReadOnly HentaiganaA1 As String = Char.ConvertFromUtf32(&H1B002)
     Private Shared ReadOnly Mixed As String = "A" & ChrW(&HE000) & ChrW(&HE005) & "漢鬱あ" & Kuzu & HentaiganaA1
 

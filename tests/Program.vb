@@ -9,6 +9,9 @@ Friend Module Program
 
     Friend Messages As New List(Of String)
 
+    ''' <summary>葛 with the variation selector U+E0102 (MJ022335).</summary>
+    Friend ReadOnly Kuzu As String = "葛" & Char.ConvertFromUtf32(&HE0102)
+
     Friend Sub Run(work As Action(Of Form1), Optional answer As Func(Of Form, Boolean) = Nothing)
         Dim failure As Exception = Nothing
         Messages.Clear()
