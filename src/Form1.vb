@@ -265,22 +265,28 @@ Public Class Form1
             Dim strHex2 As String = ""
 
             Dim strHex As String = ""
-            Dim ShiftJISLength As Integer = Convert.ToInt32(data932.Length / 2)
+            Dim ShiftJISLength As Integer = Label10Text.Length
             Dim ShiftJISCode(ShiftJISLength) As String
             Dim ShiftJISGaiji(ShiftJISLength) As String
             Dim ShiftJISMJ(ShiftJISLength) As String
 
             Dim ShiftJISCount As Integer = 0
 
-            For i = 0 To data932.Length - 2 Step 2
+            For i = 0 To data932.Length - 1 Step 2
                 strHex1 = "00" & Convert.ToString(data932(i), 16).ToUpper
-                strHex2 = "00" & Convert.ToString(data932(i + 1), 16).ToUpper
+                strHex2 = ""
                 strHex1 = strHex1.Substring(strHex1.Length - 2, 2)
-                strHex2 = strHex2.Substring(strHex2.Length - 2, 2)
+                If data932(i) < &H81 Or (data932(i) > &H9F And data932(i) < &HE0) Or data932(i) > &HFC Then
+                    '1バイト文字(ASCII、半角カナ)は1バイトだけ進める
+                    i -= 1
+                Else
+                    strHex2 = "00" & Convert.ToString(data932(i + 1), 16).ToUpper
+                    strHex2 = strHex2.Substring(strHex2.Length - 2, 2)
+                End If
 
                 ShiftJISCode(ShiftJISCount) = strHex1 & strHex2
                 ShiftJISGaiji(ShiftJISCount) =
-                    ShiftJISCode2Char(strHex1 & strHex2)
+                    ShiftJISToString(strHex1 & strHex2)
                 ShiftJISMJ(ShiftJISCount) =
                     ShiftJIS2MJNumber(strHex1 & strHex2)
 
@@ -332,22 +338,28 @@ Public Class Form1
             Dim strHex2 As String = ""
 
             Dim strHex As String = ""
-            Dim ShiftJISLength As Integer = Convert.ToInt32(data932.Length / 2)
+            Dim ShiftJISLength As Integer = Label10Text.Length
             Dim arrShiftJISCode(ShiftJISLength) As String
             Dim ShiftJISGaiji(ShiftJISLength) As String
             Dim ShiftJISMJ(ShiftJISLength) As String
 
             Dim ShiftJISCount As Integer = 0
 
-            For i = 0 To data932.Length - 2 Step 2
+            For i = 0 To data932.Length - 1 Step 2
                 strHex1 = "00" & Convert.ToString(data932(i), 16).ToUpper
-                strHex2 = "00" & Convert.ToString(data932(i + 1), 16).ToUpper
+                strHex2 = ""
                 strHex1 = strHex1.Substring(strHex1.Length - 2, 2)
-                strHex2 = strHex2.Substring(strHex2.Length - 2, 2)
+                If data932(i) < &H81 Or (data932(i) > &H9F And data932(i) < &HE0) Or data932(i) > &HFC Then
+                    '1バイト文字(ASCII、半角カナ)は1バイトだけ進める
+                    i -= 1
+                Else
+                    strHex2 = "00" & Convert.ToString(data932(i + 1), 16).ToUpper
+                    strHex2 = strHex2.Substring(strHex2.Length - 2, 2)
+                End If
 
                 arrShiftJISCode(ShiftJISCount) = strHex1 & strHex2
                 ShiftJISGaiji(ShiftJISCount) =
-                    ShiftJISCode2Char(strHex1 & strHex2)
+                    ShiftJISToString(strHex1 & strHex2)
                 ShiftJISMJ(ShiftJISCount) =
                     ShiftJIS2MJNumber(strHex1 & strHex2)
 
@@ -817,10 +829,12 @@ Public Class Form1
                 If strGetBytesText.Length > 1 Then
                     Dim StrH As String = strGetBytesText(c17).Substring(0, 2)
                     If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And strGetBytesText(c17).Length = 5 Then
-                        Dim StrL As String = strGetBytesText(c17 + 1).Substring(0, 3)
-                        If StrL = "E01" And strGetBytesText(c17 + 1).Length = 5 Then
+                        Dim StrL As String = Strings.Left(strGetBytesText(c17 + 1), 3)
+                        If StrL = "E01" AndAlso strGetBytesText(c17 + 1).Length = 5 Then
                             _arrayObject(count) = strGetBytesText(c17) & "_" & strGetBytesText(c17 + 1)
                             c17 += 1
+                        Else
+                            _arrayObject(count) = strGetBytesText(c17)
                         End If
                     Else
                         _arrayObject(count) = strGetBytesText(c17)
@@ -874,10 +888,12 @@ Public Class Form1
                 If strGetBytesText.Length > 1 Then
                     Dim StrH As String = strGetBytesText(c17).Substring(0, 2)
                     If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And strGetBytesText(c17).Length = 5 Then
-                        Dim StrL As String = strGetBytesText(c17 + 1).Substring(0, 3)
-                        If StrL = "E01" And strGetBytesText(c17 + 1).Length = 5 Then
+                        Dim StrL As String = Strings.Left(strGetBytesText(c17 + 1), 3)
+                        If StrL = "E01" AndAlso strGetBytesText(c17 + 1).Length = 5 Then
                             _arrayObject(count) = strGetBytesText(c17) & "_" & strGetBytesText(c17 + 1)
                             c17 += 1
+                        Else
+                            _arrayObject(count) = strGetBytesText(c17)
                         End If
                     Else
                         _arrayObject(count) = strGetBytesText(c17)
@@ -1114,7 +1130,7 @@ Public Class Form1
             strHex = strHex.ToUpper
             Dim str16 = ShiftJISMatchCheck(strHex)
             Dim strx As String = ""
-            If str16.Substring(0, 2) = "0X" Then
+            If str16.StartsWith("0X") Then
                 str16 = str16.Substring(2)
                 strx = ShiftJISToString(str16)
             ElseIf str16.Length = 4 Or str16.Length = 2 Then
@@ -1823,10 +1839,12 @@ Public Class Form1
                 If stUnicode.Length > 1 Then
                     Dim StrH As String = stUnicode(c17).Substring(0, 2)
                     If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And stUnicode(c17).Length = 5 Then
-                        Dim StrL As String = stUnicode(c17 + 1).Substring(0, 3)
-                        If StrL = "E01" And stUnicode(c17 + 1).Length = 5 Then
+                        Dim StrL As String = Strings.Left(stUnicode(c17 + 1), 3)
+                        If StrL = "E01" AndAlso stUnicode(c17 + 1).Length = 5 Then
                             stBufferUnicode(count) = stUnicode(c17) & "_" & stUnicode(c17 + 1)
                             c17 += 1
+                        Else
+                            stBufferUnicode(count) = stUnicode(c17)
                         End If
                     Else
                         stBufferUnicode(count) = stUnicode(c17)
@@ -1922,10 +1940,12 @@ Public Class Form1
                 If stUnicode.Length > 1 Then
                     Dim StrH As String = stUnicode(c17).Substring(0, 2)
                     If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And stUnicode(c17).Length = 5 Then
-                        Dim StrL As String = stUnicode(c17 + 1).Substring(0, 3)
-                        If StrL = "E01" And stUnicode(c17 + 1).Length = 5 Then
+                        Dim StrL As String = Strings.Left(stUnicode(c17 + 1), 3)
+                        If StrL = "E01" AndAlso stUnicode(c17 + 1).Length = 5 Then
                             stBufferUnicode(count) = stUnicode(c17) & "_" & stUnicode(c17 + 1)
                             c17 += 1
+                        Else
+                            stBufferUnicode(count) = stUnicode(c17)
                         End If
                     Else
                         stBufferUnicode(count) = stUnicode(c17)

@@ -23,16 +23,15 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub ShiftJISCodeThatIsNoCharacterOrEmptyInsertsNothing()
+    Public Sub ShiftJISCodeThatIsNoCharacterInsertsNothingAndNoCodeThePlaceholder()
         Program.Run(Sub(f)
                         f.tbShiftJISCode.Text = "8145"
                         f.btShiftJISCharacter.PerformClick()
                         f.tbShiftJISCode.Text = ""
                         f.btShiftJISCharacter.PerformClick()
-                        Assert.Equal("", f.tb1.Text)
+                        Assert.Equal("■", f.tb1.Text)
                     End Sub)
-        Assert.Equal("Shift_JISコード|文字コード(Shift_JIS)を確認してください。", Program.Messages(0))
-        Assert.Equal(2, Program.Messages.Count)
+        Assert.Equal({"Shift_JISコード|文字コード(Shift_JIS)を確認してください。"}, Program.Messages)
     End Sub
 
     <Fact>

@@ -7,20 +7,22 @@ Imports System.Text
 Public Class OutsideControlsTests
 
     Private Shared ReadOnly HentaiganaA1 As String = Char.ConvertFromUtf32(&H1B002)
-    Private Shared ReadOnly Mixed As String = "A" & ChrW(&HE000) & ChrW(&HE005) & "漢鬱あ" & Kuzu & HentaiganaA1
+    ''' <summary>U+2C000, an extension E ideograph that the MJ table here lacks, with no variation selector after it.</summary>
+    Private Shared ReadOnly ExtensionE As String = Char.ConvertFromUtf32(&H2C000)
+    Private Shared ReadOnly Mixed As String = "A" & ChrW(&HE000) & ChrW(&HE005) & "漢" & ExtensionE & "鬱あ" & Kuzu & HentaiganaA1 & ExtensionE
 
     <Fact>
     Public Sub UnicodeTextConvertsToMJ()
         Program.Run(Sub(f)
                         f.tb1.Text = Mixed
                         f.btUTF16LE.PerformClick()
-                        Assert.Equal("A髙〓漢❌あ" & Kuzu & HentaiganaA1, f.tb5.Text)
+                        Assert.Equal("A髙〓漢❌❌あ" & Kuzu & HentaiganaA1 & "❌", f.tb5.Text)
                         Dim detail = Gaiji.Forms.frmUnicodeGaiji
                         Assert.True(detail.Visible)
-                        Assert.Equal("0041 E000 E005 6F22 9B31 3042 845B_E0102 1B002 ", detail.tb2.Text)
-                        Assert.Equal("AMJ028902MJ999999漢❌あ" & Kuzu & HentaiganaA1, detail.tb3.Text)
-                        Assert.Equal("AU+9AD9U+3013漢❌あ" & Kuzu & HentaiganaA1, detail.tb4.Text)
-                        Assert.Equal("0041 9AD9 3013 6F22 274C 3042 845B_E0102 1B002 ", detail.tb6.Text)
+                        Assert.Equal("0041 E000 E005 6F22 2C000 9B31 3042 845B_E0102 1B002 2C000 ", detail.tb2.Text)
+                        Assert.Equal("AMJ028902MJ999999漢❌❌あ" & Kuzu & HentaiganaA1 & "❌", detail.tb3.Text)
+                        Assert.Equal("AU+9AD9U+3013漢❌❌あ" & Kuzu & HentaiganaA1 & "❌", detail.tb4.Text)
+                        Assert.Equal("0041 9AD9 3013 6F22 274C 274C 3042 845B_E0102 1B002 274C ", detail.tb6.Text)
                     End Sub)
     End Sub
 
@@ -29,12 +31,12 @@ Public Class OutsideControlsTests
         Program.Run(Sub(f)
                         f.tb1.Text = Mixed
                         f.btUTF16LEGaiji.PerformClick()
-                        Assert.Equal("A髙" & ChrW(&HE005) & "漢❌あ" & Kuzu & HentaiganaA1, f.tb5.Text)
+                        Assert.Equal("A髙" & ChrW(&HE005) & "漢❌❌あ" & Kuzu & HentaiganaA1 & "❌", f.tb5.Text)
                         f.btUTF16.PerformClick()
-                        Assert.Equal("A髙〓漢❌あ" & Kuzu & HentaiganaA1, f.tb5.Text)
+                        Assert.Equal("A髙〓漢❌❌あ" & Kuzu & HentaiganaA1 & "❌", f.tb5.Text)
                         f.cbMJGaiji.Checked = True
                         f.btUTF16.PerformClick()
-                        Assert.Equal("A髙" & ChrW(&HE005) & "漢❌あ" & Kuzu & HentaiganaA1, f.tb5.Text)
+                        Assert.Equal("A髙" & ChrW(&HE005) & "漢❌❌あ" & Kuzu & HentaiganaA1 & "❌", f.tb5.Text)
                     End Sub)
     End Sub
 
@@ -105,15 +107,16 @@ Public Class OutsideControlsTests
     Public Sub StepButtonsFillTheDetailWindow()
         Program.Run(Sub(f)
                         Dim detail = Gaiji.Forms.frmShiftJISGaiji
-                        f.tb1.Text = ChrW(&HE000) & "漢"
+                        f.tb1.Text = "A" & ChrW(&HE000) & "漢"
                         f.btShiftJISCode4.PerformClick()
-                        Assert.Equal("F040 8ABF  ", detail.tb2.Text)
-                        Assert.Equal("MJ028902漢", detail.tb3.Text)
-                        f.tb1.Text = ChrW(&HE003) & "漢"
+                        Assert.Equal("41 F040 8ABF  ", detail.tb2.Text)
+                        Assert.Equal("AMJ028902漢", detail.tb3.Text)
+                        f.tb1.Text = "A" & ChrW(&HE003) & "ｱ漢"
                         f.btShiftJISGaiji2MJUCSChar.PerformClick()
-                        Assert.Equal("MJ022335漢", detail.tb3.Text)
-                        Assert.Equal("U+845B_E0102漢", detail.tb4.Text)
-                        Assert.Equal(Kuzu & "漢", f.tb5.Text)
+                        Assert.Equal("41 F043 B1 8ABF  ", detail.tb2.Text)
+                        Assert.Equal("AMJ022335ｱ漢", detail.tb3.Text)
+                        Assert.Equal("AU+845B_E0102ｱ漢", detail.tb4.Text)
+                        Assert.Equal("A" & Kuzu & "ｱ漢", f.tb5.Text)
                         detail.tb3.Text = "MJ030196MJ999999"
                         f.btMatch.PerformClick()
                         Assert.Equal("U+FA11U+3013", detail.tb4.Text)
