@@ -816,31 +816,31 @@ Public Class Form1
             Dim _arrayObject As String() = {}
             ReDim _arrayObject(c)
             Dim _arrayViewObject As String = ""
-            Dim zz As Integer = 0
+            Dim intcnt As Integer = 0
             TextElementEnumerator.Reset()
             While TextElementEnumerator.MoveNext()
                 Dim st = TextElementEnumerator.GetTextElement()
-                strGetBytesText(zz) = TextElementToUCS(st)
-                zz += 1
+                strGetBytesText(intcnt) = TextElementToUCS(st)
+                intcnt += 1
             End While
 
             Dim count As Integer = 0
-            For c17 As Integer = 0 To strGetBytesText.Length - 1 - 1
+            For cnt As Integer = 0 To strGetBytesText.Length - 1 - 1
                 If strGetBytesText.Length > 1 Then
-                    Dim StrH As String = strGetBytesText(c17).Substring(0, 2)
-                    If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And strGetBytesText(c17).Length = 5 Then
-                        Dim StrL As String = Strings.Left(strGetBytesText(c17 + 1), 3)
-                        If StrL = "E01" AndAlso strGetBytesText(c17 + 1).Length = 5 Then
-                            _arrayObject(count) = strGetBytesText(c17) & "_" & strGetBytesText(c17 + 1)
-                            c17 += 1
+                    Dim StrH As String = strGetBytesText(cnt).Substring(0, 2)
+                    If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And strGetBytesText(cnt).Length = 5 Then
+                        Dim StrL As String = Strings.Left(strGetBytesText(cnt + 1), 3)
+                        If StrL = "E01" AndAlso strGetBytesText(cnt + 1).Length = 5 Then
+                            _arrayObject(count) = strGetBytesText(cnt) & "_" & strGetBytesText(cnt + 1)
+                            cnt += 1
                         Else
-                            _arrayObject(count) = strGetBytesText(c17)
+                            _arrayObject(count) = strGetBytesText(cnt)
                         End If
                     Else
-                        _arrayObject(count) = strGetBytesText(c17)
+                        _arrayObject(count) = strGetBytesText(cnt)
                     End If
                 Else
-                    _arrayObject(count) = strGetBytesText(c17)
+                    _arrayObject(count) = strGetBytesText(cnt)
                 End If
                 _arrayViewObject &= _arrayObject(count) & " "
                 count += 1
@@ -875,31 +875,31 @@ Public Class Form1
             Dim _arrayObject As String() = {}
             ReDim _arrayObject(c)
             Dim _arrayViewObject As String = ""
-            Dim zz As Integer = 0
+            Dim intcnt As Integer = 0
             TextElementEnumerator.Reset()
             While TextElementEnumerator.MoveNext()
                 Dim st = TextElementEnumerator.GetTextElement()
-                strGetBytesText(zz) = TextElementToUCS(st)
-                zz += 1
+                strGetBytesText(intcnt) = TextElementToUCS(st)
+                intcnt += 1
             End While
 
             Dim count As Integer = 0
-            For c17 As Integer = 0 To strGetBytesText.Length - 1 - 1
+            For cnt As Integer = 0 To strGetBytesText.Length - 1 - 1
                 If strGetBytesText.Length > 1 Then
-                    Dim StrH As String = strGetBytesText(c17).Substring(0, 2)
-                    If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And strGetBytesText(c17).Length = 5 Then
-                        Dim StrL As String = Strings.Left(strGetBytesText(c17 + 1), 3)
-                        If StrL = "E01" AndAlso strGetBytesText(c17 + 1).Length = 5 Then
-                            _arrayObject(count) = strGetBytesText(c17) & "_" & strGetBytesText(c17 + 1)
-                            c17 += 1
+                    Dim StrH As String = strGetBytesText(cnt).Substring(0, 2)
+                    If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And strGetBytesText(cnt).Length = 5 Then
+                        Dim StrL As String = Strings.Left(strGetBytesText(cnt + 1), 3)
+                        If StrL = "E01" AndAlso strGetBytesText(cnt + 1).Length = 5 Then
+                            _arrayObject(count) = strGetBytesText(cnt) & "_" & strGetBytesText(cnt + 1)
+                            cnt += 1
                         Else
-                            _arrayObject(count) = strGetBytesText(c17)
+                            _arrayObject(count) = strGetBytesText(cnt)
                         End If
                     Else
-                        _arrayObject(count) = strGetBytesText(c17)
+                        _arrayObject(count) = strGetBytesText(cnt)
                     End If
                 Else
-                    _arrayObject(count) = strGetBytesText(c17)
+                    _arrayObject(count) = strGetBytesText(cnt)
                 End If
                 _arrayViewObject &= _arrayObject(count) & " "
                 count += 1
@@ -962,8 +962,8 @@ Public Class Form1
             Dim i As Integer
             i = 0
             While strSurrogate(i) <> ""
-                Dim ww As Integer = Convert.ToInt32(strSurrogate(i), 16)
-                If ww > &HD7FF And ww < &HDC00 Then
+                Dim nValue As Integer = Convert.ToInt32(strSurrogate(i), 16)
+                If nValue > &HD7FF And nValue < &HDC00 Then
                     strString = SPToUnicode(strSurrogate(i), strSurrogate(i + 1))
                     strTempString = strTempString & strString & " "
                     i = i + 1
@@ -1365,16 +1365,16 @@ Public Class Form1
             Next
             frmShiftJISGaiji.tb2.Text = stBuffer
 
-            Dim nSJIS2StringSpacē As Integer = Convert.ToInt32("F040", 16)
-            Dim nSJIS3StringSpacē As Integer = Convert.ToInt32("F9FC", 16)
+            Dim nShiftJISGaijiStart As Integer = Convert.ToInt32("F040", 16)
+            Dim nShiftJISGaijiEnd As Integer = Convert.ToInt32("F9FC", 16)
 
             Dim strTempGaiji As String = ""
             Dim count As Integer = 0
             For i = 0 To stBufferLen - 1
                 If strSurrogateText(i) = "3F" Then
                     strShiftJISCode(count) = ShiftJISToString(strSurrogateText(i))
-                ElseIf Convert.ToInt32(strSurrogateText(i), 16) >= nSJIS2StringSpacē And
-                    Convert.ToInt32(strSurrogateText(i), 16) <= nSJIS3StringSpacē Then
+                ElseIf Convert.ToInt32(strSurrogateText(i), 16) >= nShiftJISGaijiStart And
+                    Convert.ToInt32(strSurrogateText(i), 16) <= nShiftJISGaijiEnd Then
                     strShiftJISCode(count) = ShiftJIS2MJNumber(strSurrogateText(i))
                 Else
                     strShiftJISCode(count) = strUnicodeText(i)
@@ -1443,15 +1443,15 @@ Public Class Form1
             Next
             frmShiftJISGaiji.tb2.Text = stBuffer
 
-            Dim nSJIS2StringSpacē As Integer = Convert.ToInt32("F040", 16)
-            Dim nSJIS3StringSpacē As Integer = Convert.ToInt32("F9FC", 16)
+            Dim nShiftJISGaijiStart As Integer = Convert.ToInt32("F040", 16)
+            Dim nShiftJISGaijiEnd As Integer = Convert.ToInt32("F9FC", 16)
 
             Dim strTempGaiji As String = ""
             For i = 0 To stBufferLen - 1
                 If strSurrogateText(i) = "3F" Then
                     strShiftJISCode(i) = ShiftJISToString(strSurrogateText(i))
-                ElseIf Convert.ToInt32(strSurrogateText(i), 16) >= nSJIS2StringSpacē And
-                    Convert.ToInt32(strSurrogateText(i), 16) <= nSJIS3StringSpacē Then
+                ElseIf Convert.ToInt32(strSurrogateText(i), 16) >= nShiftJISGaijiStart And
+                    Convert.ToInt32(strSurrogateText(i), 16) <= nShiftJISGaijiEnd Then
                     Dim str() As String = ShiftJIS2MJNumberUCS(strSurrogateText(i)).Split("$"c)
                     Dim stCharacter As String = ""
                     If str(0) = "MJ999999" Then
@@ -1827,30 +1827,30 @@ Public Class Form1
             Dim strBufferMJNumber As String = ""
 
             UnicodeEnumerator.Reset()
-            Dim zz As Integer = 0
+            Dim intcnt As Integer = 0
             While UnicodeEnumerator.MoveNext()
                 Dim st = UnicodeEnumerator.GetTextElement()
-                stUnicode(zz) = TextElementToUCS(st)
-                zz = zz + 1
+                stUnicode(intcnt) = TextElementToUCS(st)
+                intcnt = intcnt + 1
             End While
 
             Dim count As Integer = 0
-            For c17 As Integer = 0 To stUnicode.Length - 1 - 1
+            For cnt As Integer = 0 To stUnicode.Length - 1 - 1
                 If stUnicode.Length > 1 Then
-                    Dim StrH As String = stUnicode(c17).Substring(0, 2)
-                    If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And stUnicode(c17).Length = 5 Then
-                        Dim StrL As String = Strings.Left(stUnicode(c17 + 1), 3)
-                        If StrL = "E01" AndAlso stUnicode(c17 + 1).Length = 5 Then
-                            stBufferUnicode(count) = stUnicode(c17) & "_" & stUnicode(c17 + 1)
-                            c17 += 1
+                    Dim StrH As String = stUnicode(cnt).Substring(0, 2)
+                    If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And stUnicode(cnt).Length = 5 Then
+                        Dim StrL As String = Strings.Left(stUnicode(cnt + 1), 3)
+                        If StrL = "E01" AndAlso stUnicode(cnt + 1).Length = 5 Then
+                            stBufferUnicode(count) = stUnicode(cnt) & "_" & stUnicode(cnt + 1)
+                            cnt += 1
                         Else
-                            stBufferUnicode(count) = stUnicode(c17)
+                            stBufferUnicode(count) = stUnicode(cnt)
                         End If
                     Else
-                        stBufferUnicode(count) = stUnicode(c17)
+                        stBufferUnicode(count) = stUnicode(cnt)
                     End If
                 Else
-                    stBufferUnicode(count) = stUnicode(c17)
+                    stBufferUnicode(count) = stUnicode(cnt)
                 End If
                 count += 1
             Next
@@ -1866,7 +1866,7 @@ Public Class Form1
             Next
             frmUnicodeGaiji.tb2.Text = strBufferUnicode
             Dim nUserGaijiSpaceStart As Integer = Convert.ToInt32("E000", 16)
-            Dim nUserGaijigStringSpacē As Integer = Convert.ToInt32("F8FF", 16)
+            Dim nUserGaijiSpaceEnd As Integer = Convert.ToInt32("F8FF", 16)
             '------------------------
             Dim tempGaijiString As String = ""
 
@@ -1880,7 +1880,7 @@ Public Class Form1
 
                 Else
                     Dim nValue As Integer = Convert.ToInt32(stBufferUnicode(j), 16)
-                    If (nValue >= nUserGaijiSpaceStart And nValue <= nUserGaijigStringSpacē) Then
+                    If (nValue >= nUserGaijiSpaceStart And nValue <= nUserGaijiSpaceEnd) Then
                         stGaiji(j) = UCS2MJNumber(stBufferUnicode(j))
                     Else
                         If stMJNumber(j) = "MJ999999" Then
@@ -1928,30 +1928,30 @@ Public Class Form1
             Dim strBufferMJNumber As String = ""
 
             UnicodeEnumerator.Reset()
-            Dim zz As Integer = 0
+            Dim intcnt As Integer = 0
             While UnicodeEnumerator.MoveNext()
                 Dim st = UnicodeEnumerator.GetTextElement()
-                stUnicode(zz) = TextElementToUCS(st)
-                zz = zz + 1
+                stUnicode(intcnt) = TextElementToUCS(st)
+                intcnt = intcnt + 1
             End While
 
             Dim count As Integer = 0
-            For c17 As Integer = 0 To stUnicode.Length - 1 - 1
+            For cnt As Integer = 0 To stUnicode.Length - 1 - 1
                 If stUnicode.Length > 1 Then
-                    Dim StrH As String = stUnicode(c17).Substring(0, 2)
-                    If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And stUnicode(c17).Length = 5 Then
-                        Dim StrL As String = Strings.Left(stUnicode(c17 + 1), 3)
-                        If StrL = "E01" AndAlso stUnicode(c17 + 1).Length = 5 Then
-                            stBufferUnicode(count) = stUnicode(c17) & "_" & stUnicode(c17 + 1)
-                            c17 += 1
+                    Dim StrH As String = stUnicode(cnt).Substring(0, 2)
+                    If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And stUnicode(cnt).Length = 5 Then
+                        Dim StrL As String = Strings.Left(stUnicode(cnt + 1), 3)
+                        If StrL = "E01" AndAlso stUnicode(cnt + 1).Length = 5 Then
+                            stBufferUnicode(count) = stUnicode(cnt) & "_" & stUnicode(cnt + 1)
+                            cnt += 1
                         Else
-                            stBufferUnicode(count) = stUnicode(c17)
+                            stBufferUnicode(count) = stUnicode(cnt)
                         End If
                     Else
-                        stBufferUnicode(count) = stUnicode(c17)
+                        stBufferUnicode(count) = stUnicode(cnt)
                     End If
                 Else
-                    stBufferUnicode(count) = stUnicode(c17)
+                    stBufferUnicode(count) = stUnicode(cnt)
                 End If
                 count += 1
             Next
@@ -1967,7 +1967,7 @@ Public Class Form1
             Next
             frmUnicodeGaiji.tb2.Text = strBufferUnicode
             Dim nUserGaijiSpaceStart As Integer = Convert.ToInt32("E000", 16)
-            Dim nUserGaijigStringSpacē As Integer = Convert.ToInt32("F8FF", 16)
+            Dim nUserGaijiSpaceEnd As Integer = Convert.ToInt32("F8FF", 16)
             '------------------------
             Dim tempGaijiString As String = ""
 
@@ -1981,7 +1981,7 @@ Public Class Form1
 
                 Else
                     Dim nValue As Integer = Convert.ToInt32(stBufferUnicode(j), 16)
-                    If (nValue >= nUserGaijiSpaceStart And nValue <= nUserGaijigStringSpacē) Then
+                    If (nValue >= nUserGaijiSpaceStart And nValue <= nUserGaijiSpaceEnd) Then
                         If stMJNumber(j) = "MJ999999" Then
                             stGaiji(j) = UCSToString6(stBufferUnicode(j))
                         Else
