@@ -39,13 +39,13 @@ Public Class Form1
         Public dicKoseki As String
         Public dicGaku As String
 
-        Public Sub New(ByVal id As String, ByVal mj As String, ByVal charname As String, ByVal unicode As String, ByVal moji As String, ByVal mojiunicoce As String, ByVal onka As String, ByVal koseki As String, ByVal gaku As String)
+        Public Sub New(ByVal id As String, ByVal mj As String, ByVal charname As String, ByVal unicode As String, ByVal moji As String, ByVal mojiunicode As String, ByVal onka As String, ByVal koseki As String, ByVal gaku As String)
             Me.dicID = id
             Me.dicMJ = mj
             Me.dicCharName = charname
             Me.dicUnicode = unicode
             Me.dicMoji = moji
-            Me.dicMojiUnicode = mojiunicoce
+            Me.dicMojiUnicode = mojiunicode
             Me.dicOnka = onka
             Me.dicKoseki = koseki
             Me.dicGaku = gaku
@@ -69,7 +69,7 @@ Public Class Form1
     End Class
 
     Dim arrayMJMap As MJDataMap()
-    Dim arrayHentagana As Hentaigana()
+    Dim arrayHentaigana As Hentaigana()
     Dim arrayShift932Gaiji As Shift932Gaiji()
     Dim blMJGaiji As Boolean = False
     Dim blShiftJISGaiji As Boolean = False
@@ -148,16 +148,15 @@ Public Class Form1
     Private Sub HentaiganaSplit()
         Try
 
-            Dim Hentaigana = New MJIH00201()
-            Dim strHentaigana = Hentaigana.TextData
+            Dim MJIH = New MJIH00201()
 
-            Dim stHentaigana As String = strHentaigana.Replace(vbCr, "")
+            Dim stHentaigana As String = MJIH.TextData.Replace(vbCr, "")
             Dim stRecord As String() = stHentaigana.Split("/"c)
-            ReDim arrayHentagana(stRecord.Length - 1)
+            ReDim arrayHentaigana(stRecord.Length - 1)
 
             For cnt As Integer = 0 To stRecord.Length - 1
                 Dim stFields As String() = stRecord(cnt).Split(","c)
-                arrayHentagana(cnt) = New Hentaigana(stFields(0), stFields(1), stFields(2), stFields(3),
+                arrayHentaigana(cnt) = New Hentaigana(stFields(0), stFields(1), stFields(2), stFields(3),
                             stFields(4), stFields(5), stFields(6), stFields(7), stFields(8))
             Next
 
@@ -257,15 +256,15 @@ Public Class Form1
 
     Private Sub btShiftJISCode4_Click(sender As Object, e As EventArgs) Handles btShiftJISCode4.Click
         Try
-            Dim Label10Text As String = tb1.Text
+            Dim strText As String = tb1.Text
             Dim encoding932 As System.Text.Encoding = System.Text.Encoding.GetEncoding(932)
-            Dim data932 As Byte() = encoding932.GetBytes(Label10Text)
+            Dim data932 As Byte() = encoding932.GetBytes(strText)
 
             Dim strHex1 As String = ""
             Dim strHex2 As String = ""
 
             Dim strHex As String = ""
-            Dim ShiftJISLength As Integer = Label10Text.Length
+            Dim ShiftJISLength As Integer = strText.Length
             Dim ShiftJISCode(ShiftJISLength) As String
             Dim ShiftJISGaiji(ShiftJISLength) As String
             Dim ShiftJISMJ(ShiftJISLength) As String
@@ -328,17 +327,16 @@ Public Class Form1
 
     End Sub
 
-    Private Sub ShiftJISGaiji2MJUCSCharacter(ByVal ShiftJISCode As String)
+    Private Sub ShiftJISGaiji2MJUCSCharacter(ByVal strText As String)
         Try
-            Dim Label10Text As String = ShiftJISCode
             Dim encoding932 As System.Text.Encoding = System.Text.Encoding.GetEncoding(932)
-            Dim data932 As Byte() = encoding932.GetBytes(Label10Text)
+            Dim data932 As Byte() = encoding932.GetBytes(strText)
 
             Dim strHex1 As String = ""
             Dim strHex2 As String = ""
 
             Dim strHex As String = ""
-            Dim ShiftJISLength As Integer = Label10Text.Length
+            Dim ShiftJISLength As Integer = strText.Length
             Dim arrShiftJISCode(ShiftJISLength) As String
             Dim ShiftJISGaiji(ShiftJISLength) As String
             Dim ShiftJISMJ(ShiftJISLength) As String
@@ -515,17 +513,17 @@ Public Class Form1
                 intcnt += 1
             End While
 
-            Dim strUCSChacterBuffer As String = frmShiftJISGaiji.tb3.Text
+            Dim strUCSTextBuffer As String = frmShiftJISGaiji.tb3.Text
             Dim strCharacterBuffer As String = frmShiftJISGaiji.tb3.Text
 
             For i = 0 To intcnt - 1
                 Dim strUCSBuffer As String = MJNumberToUCS(strOriginal(i))
-                Dim strUCSCharactorBuffer As String = UCSToString6(strUCSBuffer.Substring(2))
-                strUCSChacterBuffer = strUCSChacterBuffer.Replace(strOriginal(i), strUCSBuffer)
-                strCharacterBuffer = strCharacterBuffer.Replace(strOriginal(i), strUCSCharactorBuffer)
+                Dim strUCSCharacter As String = UCSToString6(strUCSBuffer.Substring(2))
+                strUCSTextBuffer = strUCSTextBuffer.Replace(strOriginal(i), strUCSBuffer)
+                strCharacterBuffer = strCharacterBuffer.Replace(strOriginal(i), strUCSCharacter)
             Next
 
-            frmShiftJISGaiji.tb4.Text = strUCSChacterBuffer
+            frmShiftJISGaiji.tb4.Text = strUCSTextBuffer
             tb5.Text = strCharacterBuffer
 
         Catch ex As Exception
@@ -554,17 +552,17 @@ Public Class Form1
                 intcnt += 1
             End While
 
-            Dim strUCSChacterBuffer As String = strCharacterMJNumber
+            Dim strUCSTextBuffer As String = strCharacterMJNumber
             Dim strCharacterBuffer As String = strCharacterMJNumber
 
             For i = 0 To intcnt - 1
                 Dim strUCSBuffer As String = MJNumberToUCS(strOriginal(i))
-                Dim strUCSCharactorBuffer As String = UCSToString6(strUCSBuffer.Substring(2))
-                strUCSChacterBuffer = strUCSChacterBuffer.Replace(strOriginal(i), strUCSBuffer)
-                strCharacterBuffer = strCharacterBuffer.Replace(strOriginal(i), strUCSCharactorBuffer)
+                Dim strUCSCharacter As String = UCSToString6(strUCSBuffer.Substring(2))
+                strUCSTextBuffer = strUCSTextBuffer.Replace(strOriginal(i), strUCSBuffer)
+                strCharacterBuffer = strCharacterBuffer.Replace(strOriginal(i), strUCSCharacter)
             Next
 
-            frmUnicodeGaiji.tb4.Text = strUCSChacterBuffer
+            frmUnicodeGaiji.tb4.Text = strUCSTextBuffer
             Return strCharacterBuffer
 
         Catch ex As Exception
@@ -593,17 +591,17 @@ Public Class Form1
                 intcnt += 1
             End While
 
-            Dim strUCSChacterBuffer As String = frmShiftJISGaiji.tb3.Text
+            Dim strUCSTextBuffer As String = frmShiftJISGaiji.tb3.Text
             Dim strCharacterBuffer As String = frmShiftJISGaiji.tb3.Text
 
             For i = 0 To intcnt - 1
                 Dim strUCSBuffer As String = MJNumberToUCS(strOriginal(i))
-                Dim strUCSCharactorBuffer As String = UCSToString6(strUCSBuffer.Substring(2))
-                strUCSChacterBuffer = strUCSChacterBuffer.Replace(strOriginal(i), strUCSBuffer)
-                strCharacterBuffer = strCharacterBuffer.Replace(strOriginal(i), strUCSCharactorBuffer)
+                Dim strUCSCharacter As String = UCSToString6(strUCSBuffer.Substring(2))
+                strUCSTextBuffer = strUCSTextBuffer.Replace(strOriginal(i), strUCSBuffer)
+                strCharacterBuffer = strCharacterBuffer.Replace(strOriginal(i), strUCSCharacter)
             Next
 
-            frmShiftJISGaiji.tb4.Text = strUCSChacterBuffer
+            frmShiftJISGaiji.tb4.Text = strUCSTextBuffer
             tb5.Text = strCharacterBuffer
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -643,7 +641,7 @@ Public Class Form1
 
         Try
             Dim tgt_value As IEnumerable(Of Hentaigana) =
-                New List(Of Hentaigana)(arrayHentagana)
+                New List(Of Hentaigana)(arrayHentaigana)
 
             Dim sel = From n In tgt_value
                     Where n.dicMJ = strMJ
@@ -811,42 +809,42 @@ Public Class Form1
 
             Dim aryRec As String() = {}
             ReDim aryRec(c)
-            Dim strGetBytesText As String() = {}
-            ReDim strGetBytesText(c)
-            Dim _arrayObject As String() = {}
-            ReDim _arrayObject(c)
-            Dim _arrayViewObject As String = ""
+            Dim stUnicode As String() = {}
+            ReDim stUnicode(c)
+            Dim stBufferUnicode As String() = {}
+            ReDim stBufferUnicode(c)
+            Dim strBufferUnicode As String = ""
             Dim intcnt As Integer = 0
             TextElementEnumerator.Reset()
             While TextElementEnumerator.MoveNext()
                 Dim st = TextElementEnumerator.GetTextElement()
-                strGetBytesText(intcnt) = TextElementToUCS(st)
+                stUnicode(intcnt) = TextElementToUCS(st)
                 intcnt += 1
             End While
 
             Dim count As Integer = 0
-            For cnt As Integer = 0 To strGetBytesText.Length - 1 - 1
-                If strGetBytesText.Length > 1 Then
-                    Dim StrH As String = strGetBytesText(cnt).Substring(0, 2)
-                    If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And strGetBytesText(cnt).Length = 5 Then
-                        Dim StrL As String = Strings.Left(strGetBytesText(cnt + 1), 3)
-                        If StrL = "E01" AndAlso strGetBytesText(cnt + 1).Length = 5 Then
-                            _arrayObject(count) = strGetBytesText(cnt) & "_" & strGetBytesText(cnt + 1)
+            For cnt As Integer = 0 To stUnicode.Length - 1 - 1
+                If stUnicode.Length > 1 Then
+                    Dim StrH As String = stUnicode(cnt).Substring(0, 2)
+                    If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And stUnicode(cnt).Length = 5 Then
+                        Dim StrL As String = Strings.Left(stUnicode(cnt + 1), 3)
+                        If StrL = "E01" AndAlso stUnicode(cnt + 1).Length = 5 Then
+                            stBufferUnicode(count) = stUnicode(cnt) & "_" & stUnicode(cnt + 1)
                             cnt += 1
                         Else
-                            _arrayObject(count) = strGetBytesText(cnt)
+                            stBufferUnicode(count) = stUnicode(cnt)
                         End If
                     Else
-                        _arrayObject(count) = strGetBytesText(cnt)
+                        stBufferUnicode(count) = stUnicode(cnt)
                     End If
                 Else
-                    _arrayObject(count) = strGetBytesText(cnt)
+                    stBufferUnicode(count) = stUnicode(cnt)
                 End If
-                _arrayViewObject &= _arrayObject(count) & " "
+                strBufferUnicode &= stBufferUnicode(count) & " "
                 count += 1
             Next
 
-            Return _arrayViewObject
+            Return strBufferUnicode
 
         Catch ex As Exception
             Return ""
@@ -870,42 +868,42 @@ Public Class Form1
 
             Dim aryRec As String() = {}
             ReDim aryRec(c)
-            Dim strGetBytesText As String() = {}
-            ReDim strGetBytesText(c)
-            Dim _arrayObject As String() = {}
-            ReDim _arrayObject(c)
-            Dim _arrayViewObject As String = ""
+            Dim stUnicode As String() = {}
+            ReDim stUnicode(c)
+            Dim stBufferUnicode As String() = {}
+            ReDim stBufferUnicode(c)
+            Dim strBufferUnicode As String = ""
             Dim intcnt As Integer = 0
             TextElementEnumerator.Reset()
             While TextElementEnumerator.MoveNext()
                 Dim st = TextElementEnumerator.GetTextElement()
-                strGetBytesText(intcnt) = TextElementToUCS(st)
+                stUnicode(intcnt) = TextElementToUCS(st)
                 intcnt += 1
             End While
 
             Dim count As Integer = 0
-            For cnt As Integer = 0 To strGetBytesText.Length - 1 - 1
-                If strGetBytesText.Length > 1 Then
-                    Dim StrH As String = strGetBytesText(cnt).Substring(0, 2)
-                    If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And strGetBytesText(cnt).Length = 5 Then
-                        Dim StrL As String = Strings.Left(strGetBytesText(cnt + 1), 3)
-                        If StrL = "E01" AndAlso strGetBytesText(cnt + 1).Length = 5 Then
-                            _arrayObject(count) = strGetBytesText(cnt) & "_" & strGetBytesText(cnt + 1)
+            For cnt As Integer = 0 To stUnicode.Length - 1 - 1
+                If stUnicode.Length > 1 Then
+                    Dim StrH As String = stUnicode(cnt).Substring(0, 2)
+                    If (StrH = "2C" Or StrH = "2D" Or StrH = "2E") And stUnicode(cnt).Length = 5 Then
+                        Dim StrL As String = Strings.Left(stUnicode(cnt + 1), 3)
+                        If StrL = "E01" AndAlso stUnicode(cnt + 1).Length = 5 Then
+                            stBufferUnicode(count) = stUnicode(cnt) & "_" & stUnicode(cnt + 1)
                             cnt += 1
                         Else
-                            _arrayObject(count) = strGetBytesText(cnt)
+                            stBufferUnicode(count) = stUnicode(cnt)
                         End If
                     Else
-                        _arrayObject(count) = strGetBytesText(cnt)
+                        stBufferUnicode(count) = stUnicode(cnt)
                     End If
                 Else
-                    _arrayObject(count) = strGetBytesText(cnt)
+                    stBufferUnicode(count) = stUnicode(cnt)
                 End If
-                _arrayViewObject &= _arrayObject(count) & " "
+                strBufferUnicode &= stBufferUnicode(count) & " "
                 count += 1
             Next
 
-            Return _arrayViewObject
+            Return strBufferUnicode
 
         Catch ex As Exception
             Return ""
@@ -2205,7 +2203,7 @@ Public Class Form1
 
             '変体仮名のMJを取得する
             Dim tgt_value As IEnumerable(Of Hentaigana) =
-                New List(Of Hentaigana)(arrayHentagana)
+                New List(Of Hentaigana)(arrayHentaigana)
 
             Dim stUnicode = "U+" & strUnicode
             Dim sel = From n In tgt_value
@@ -2229,7 +2227,7 @@ Public Class Form1
         Try
 
             Dim tgt_value As IEnumerable(Of Hentaigana) =
-                New List(Of Hentaigana)(arrayHentagana)
+                New List(Of Hentaigana)(arrayHentaigana)
 
             Dim sel = From n In tgt_value
             Where n.dicOnka Like "*" & strOnka & "*"
