@@ -1576,9 +1576,9 @@ Public Class Form1
                 'ダイアログボックスの実行
                 If saveFileDialog1.ShowDialog() = DialogResult.OK Then
                     PathS932 = saveFileDialog1.FileName
-                    Dim encUnicode As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
+                    Dim encShiftJIS As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
                     'StreamWriterを作成する
-                    Using sw As New StreamWriter(PathS932, False, encUnicode) 'If False "Append or not"(追記するか)
+                    Using sw As New StreamWriter(PathS932, False, encShiftJIS) 'If False "Append or not"(追記するか)
                         'StreamWriterにTextの文字を書き込む
                         sw.WriteLine(SaveData)
                         'StreamWriterを閉じる
