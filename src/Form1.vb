@@ -86,7 +86,7 @@ Public Class Form1
             tbShiftJISCode.Select()
             tb1.Select(tb1.Text.Length, 0)
             tbShiftJISCode.Select(tbShiftJISCode.Text.Length, 0)
-            lbFont.Text = "[フォント名] IPAmj明朝 " & Convert.ToString(24)
+            lbFont.Text = "[フォント名] IPAmj明朝 24"
             btShiftJISCharacter.Select()
             tbUnicodeCode.Select()
         Catch ex As Exception
@@ -97,7 +97,6 @@ Public Class Form1
     Private Sub MJ601Split()
         Try
             Dim buffer As String = ""
-            Dim listCount As Integer = 0
             Dim totalCount As Integer = 0
             Dim count As Integer = 0
 
@@ -118,15 +117,7 @@ Public Class Form1
                 buffer = buffer.Replace(vbCr, "")
                 '分割する
                 Dim stRecord As String() = buffer.Split("/"c)
-                Select Case i
-                    Case 0
-                        listCount = stRecord.Length
-                    Case 1
-                        listCount = stRecord.Length
-                    Case 2
-                        listCount = stRecord.Length
-                End Select
-                totalCount += listCount
+                totalCount += stRecord.Length
                 ReDim Preserve arrayMJMap(totalCount - 1)
 
                 For cnt As Integer = 0 To stRecord.Length - 1
@@ -229,10 +220,6 @@ Public Class Form1
             Dim strHex1 As String = ""
             Dim strHex2 As String = ""
 
-            Dim strHex As String = ""
-            Dim ShiftJISLength As Integer = Convert.ToInt32(data932.Length / 2)
-            Dim ShiftJISCount As Integer = 0
-
             Dim blECheck As Boolean = False
 
             For i = 0 To data932.Length - 2 Step 2
@@ -244,8 +231,6 @@ Public Class Form1
                     blECheck = True
                     Exit For
                 End If
-
-                ShiftJISCount += 1
             Next
             blExit = blECheck
         Catch ex As Exception
@@ -263,7 +248,6 @@ Public Class Form1
             Dim strHex1 As String = ""
             Dim strHex2 As String = ""
 
-            Dim strHex As String = ""
             Dim ShiftJISLength As Integer = strText.Length
             Dim ShiftJISCode(ShiftJISLength) As String
             Dim ShiftJISGaiji(ShiftJISLength) As String
@@ -298,16 +282,6 @@ Public Class Form1
             Next
             frmShiftJISGaiji.tb2.Text = stStrShift_JIS
 
-            Dim stStrURIGaiji = ""
-            For i = 0 To ShiftJISCode.Length - 1
-                stStrURIGaiji &= ShiftJISGaiji(i)
-            Next
-
-            Dim stStrMJ = ""
-            For i = 0 To ShiftJISCode.Length - 1
-                stStrMJ &= ShiftJISMJ(i)
-            Next
-
             Dim strTempGaiji(ShiftJISLength) As String
             Dim stTempViewGaiji = ""
             For i = 0 To ShiftJISCode.Length - 1
@@ -335,7 +309,6 @@ Public Class Form1
             Dim strHex1 As String = ""
             Dim strHex2 As String = ""
 
-            Dim strHex As String = ""
             Dim ShiftJISLength As Integer = strText.Length
             Dim arrShiftJISCode(ShiftJISLength) As String
             Dim ShiftJISGaiji(ShiftJISLength) As String
@@ -369,16 +342,6 @@ Public Class Form1
                 stStrShift_JIS &= arrShiftJISCode(i) & " "
             Next
             frmShiftJISGaiji.tb2.Text = stStrShift_JIS
-
-            Dim stStrURIGaiji = ""
-            For i = 0 To arrShiftJISCode.Length - 1
-                stStrURIGaiji &= ShiftJISGaiji(i)
-            Next
-
-            Dim stStrMJ = ""
-            For i = 0 To arrShiftJISCode.Length - 1
-                stStrMJ &= ShiftJISMJ(i)
-            Next
 
             Dim strTempGaiji(ShiftJISLength) As String
             Dim stTempViewGaiji = ""
@@ -459,7 +422,6 @@ Public Class Form1
 
             Dim strMJ As String = ""
             For Each n In sel
-                Dim temp = n.dicMJ
                 strMJ = n.dicMJ & "$" & n.dicUnicode
             Next
             Return strMJ
@@ -691,9 +653,8 @@ Public Class Form1
         '文字列に戻す
         Try
             Dim enc As System.Text.Encoding = System.Text.Encoding.Unicode
-            Dim strUnicodeBuffer As String = teUCS
             Dim stUCS As String = ""
-            Dim strUnicodeRecord As String() = strUnicodeBuffer.Split(Convert.ToChar("_"))
+            Dim strUnicodeRecord As String() = teUCS.Split("_"c)
             For cnt As Integer = 0 To strUnicodeRecord.Length - 1
                 Dim strUCS As String = enc.GetString(UnicodeByteData(strUnicodeRecord(cnt)))
                 stUCS &= strUCS
@@ -724,14 +685,11 @@ Public Class Form1
                     Dim m As Integer = Convert.ToInt32(strUnicode.Substring(2, 2), 16)
                     BytesUnicode = New Byte() {Convert.ToByte(m), Convert.ToByte(n)}
                 Case 5
-                    Dim nBaseP1 As Integer = Convert.ToInt32(&H10000)
-                    Dim nBaseP2 As Integer = Convert.ToInt32(&H400)
+                    Dim nBaseP1 As Integer = &H10000
+                    Dim nBaseP2 As Integer = &H400
 
                     Dim nSegmentHS As Integer = Convert.ToInt32(Math.Floor((nUnicodeValue - nBaseP1) / nBaseP2)) '上位サロゲート
-                    Dim nSegmentLS As Integer = Convert.ToInt32(((nUnicodeValue - nBaseP1) Mod nBaseP2)) '下位サロゲート
-
-                    Dim HSString As String = Convert.ToString(nSegmentHS + &HD800, 16).ToUpper
-                    Dim LSString As String = Convert.ToString(nSegmentLS + &HDC00, 16).ToUpper
+                    Dim nSegmentLS As Integer = (nUnicodeValue - nBaseP1) Mod nBaseP2 '下位サロゲート
 
                     Dim m1 As Integer = (nSegmentHS + &HD800) \ 256
                     Dim n1 As Integer = (nSegmentHS + &HD800) Mod 256
@@ -742,14 +700,11 @@ Public Class Form1
                     BytesUnicode = New Byte() {Convert.ToByte(n1), Convert.ToByte(m1), Convert.ToByte(n2), Convert.ToByte(m2)}
 
                 Case 6
-                    Dim nBaseP1 As Integer = Convert.ToInt32(&H10000)
-                    Dim nBaseP2 As Integer = Convert.ToInt32(&H400)
+                    Dim nBaseP1 As Integer = &H10000
+                    Dim nBaseP2 As Integer = &H400
 
                     Dim nSegmentHS As Integer = Convert.ToInt32(Math.Floor((nUnicodeValue - nBaseP1) / nBaseP2)) '上位サロゲート
-                    Dim nSegmentLS As Integer = Convert.ToInt32(((nUnicodeValue - nBaseP1) Mod nBaseP2)) '下位サロゲート
-
-                    Dim HSString As String = Convert.ToString(nSegmentHS + &HD800, 16).ToUpper
-                    Dim LSString As String = Convert.ToString(nSegmentLS + &HDC00, 16).ToUpper
+                    Dim nSegmentLS As Integer = (nUnicodeValue - nBaseP1) Mod nBaseP2 '下位サロゲート
 
                     Dim m1 As Integer = (nSegmentHS + &HD800) \ 256
                     Dim n1 As Integer = (nSegmentHS + &HD800) Mod 256
@@ -772,7 +727,6 @@ Public Class Form1
     Private Sub btCharacter2Unicode_Click(sender As Object, e As EventArgs) Handles btCharacter2Unicode.Click
         Try
             Dim stBuffer As String = tb5.Text
-            Dim enc As System.Text.Encoding = System.Text.Encoding.Unicode
             Dim strUCS As String = ""
 
             Dim TextElementEnumerator = System.Globalization.StringInfo.GetTextElementEnumerator(stBuffer)
@@ -796,19 +750,13 @@ Public Class Form1
     Private Function Character2UCS(ByVal strS As String) As String
 
         Try
-            Dim stBuffer As String = strS
-            Dim enc As System.Text.Encoding = System.Text.Encoding.Unicode
-            Dim strUCS As String = ""
-
-            Dim TextElementEnumerator = System.Globalization.StringInfo.GetTextElementEnumerator(stBuffer)
+            Dim TextElementEnumerator = System.Globalization.StringInfo.GetTextElementEnumerator(strS)
             TextElementEnumerator.Reset()
             Dim c As Integer = 0
             While TextElementEnumerator.MoveNext()
                 c = c + 1
             End While
 
-            Dim aryRec As String() = {}
-            ReDim aryRec(c)
             Dim stUnicode As String() = {}
             ReDim stUnicode(c)
             Dim stBufferUnicode As String() = {}
@@ -855,19 +803,13 @@ Public Class Form1
     Private Function Character2UCS_OLD(ByVal strS As String) As String
 
         Try
-            Dim stBuffer As String = strS
-            Dim enc As System.Text.Encoding = System.Text.Encoding.Unicode
-            Dim strUCS As String = ""
-
-            Dim TextElementEnumerator = System.Globalization.StringInfo.GetTextElementEnumerator(stBuffer)
+            Dim TextElementEnumerator = System.Globalization.StringInfo.GetTextElementEnumerator(strS)
             TextElementEnumerator.Reset()
             Dim c As Integer = 0
             While TextElementEnumerator.MoveNext()
                 c = c + 1
             End While
 
-            Dim aryRec As String() = {}
-            ReDim aryRec(c)
             Dim stUnicode As String() = {}
             ReDim stUnicode(c)
             Dim stBufferUnicode As String() = {}
@@ -914,8 +856,6 @@ Public Class Form1
     Private Sub Character2Unicode()
         Try
             Dim stBuffer As String = tb5.Text
-            Dim enc As System.Text.Encoding = System.Text.Encoding.Unicode
-            Dim strUCS As String = ""
 
             Dim TextElementEnumerator = System.Globalization.StringInfo.GetTextElementEnumerator(stBuffer)
             TextElementEnumerator.Reset()
@@ -984,9 +924,9 @@ Public Class Form1
             Dim nHS As Integer = Convert.ToInt32(HS, 16)
             Dim nLS As Integer = Convert.ToInt32(LS, 16)
 
-            Dim nBaseP1 As Integer = Convert.ToInt32(&H10000)
-            Dim nBaseP2 As Integer = Convert.ToInt32(&H400)
-            Dim nUnicode As Integer = &H10000 + (nHS - &HD800) * 1024 + (nLS - &HDC00)
+            Dim nBaseP1 As Integer = &H10000
+            Dim nBaseP2 As Integer = &H400
+            Dim nUnicode As Integer = nBaseP1 + (nHS - &HD800) * nBaseP2 + (nLS - &HDC00)
             Dim strUnicode As String = Convert.ToString(nUnicode, 16).ToUpper
             Return strUnicode
         Catch ex As Exception
@@ -1018,9 +958,6 @@ Public Class Form1
     End Sub
 
     Private Sub btFileOpenDialog_Click(sender As Object, e As EventArgs) Handles btFileOpenDialog.Click
-        '開いたファイルのフルパス名を格納する変数
-        Dim strFileName As String = String.Empty
-        Dim strFilePath As String = String.Empty
         Try
             Me.lbFullPath.Text = String.Empty
             Me.lbFileName.Text = String.Empty
@@ -1047,9 +984,6 @@ Public Class Form1
     End Sub
 
     Private Sub btShiftJIS_Open_Click(sender As Object, e As EventArgs) Handles btShiftJIS_Open.Click
-        '開いたファイルのフルパス名を格納する変数
-        Dim strFileName As String = String.Empty
-        Dim strFilePath As String = String.Empty
         Try
             Me.lbFullPath.Text = String.Empty
             Me.lbFileName.Text = String.Empty
@@ -1139,9 +1073,7 @@ Public Class Form1
 
             'Byte配列に変換(内部的にUTF-16に変換された後、バイト配列が取得されます)
             Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding(932)
-            Dim data As Byte() = New Byte() {}
-            Dim strTemp As String = strx
-            data = enc.GetBytes(strTemp)
+            Dim data As Byte() = enc.GetBytes(strx)
             Dim strChar As String = ""
             For i = 0 To data.Length - 1
                 Dim strHexBuffer As String = "00" & Convert.ToString(data(i), 16).ToUpper
@@ -1490,9 +1422,6 @@ Public Class Form1
     End Sub
 
     Private Sub tsmFileOpen_Shift_JIS_Click(sender As Object, e As EventArgs) Handles tsmFileOpen_Shift_JIS.Click
-        '開いたファイルのフルパス名を格納する変数
-        Dim strFileName As String = String.Empty
-        Dim strFilePath As String = String.Empty
         Try
             Me.lbFullPath.Text = String.Empty
             Me.lbFileName.Text = String.Empty
@@ -1529,9 +1458,6 @@ Public Class Form1
     End Sub
 
     Private Sub tsmFileOpen_Unicode_Click(sender As Object, e As EventArgs)
-        '開いたファイルのフルパス名を格納する変数
-        Dim strFileName As String = String.Empty
-        Dim strFilePath As String = String.Empty
         Try
             Me.lbFullPath.Text = String.Empty
             Me.lbFileName.Text = String.Empty
@@ -1674,7 +1600,7 @@ Public Class Form1
                 If fd.ShowDialog() = DialogResult.OK Then
                     'TextBox1に設定を反映させる
                     tb1.Font = fd.Font
-                    Dim fontsize As Single = Convert.ToSingle(fd.Font.Size)
+                    Dim fontsize As Single = fd.Font.Size
                     tb5.Font = New Font("IPAmj明朝", fontsize, FontStyle.Regular)
                     tb1.ForeColor = fd.Color
                     ' ラベルにフォントの情報を表示
@@ -1822,7 +1748,6 @@ Public Class Form1
             Dim stGaiji As String() = {}
             ReDim stGaiji(c)
             Dim strBufferUnicode As String = ""
-            Dim strBufferMJNumber As String = ""
 
             UnicodeEnumerator.Reset()
             Dim intcnt As Integer = 0
@@ -1853,14 +1778,10 @@ Public Class Form1
                 count += 1
             Next
 
-            Dim strUnicodeBufferText As String = ""
-
             For u As Integer = 0 To count - 1
                 strBufferUnicode = strBufferUnicode & stBufferUnicode(u) & " "
                 stMJNumber(u) = MJNumberCheck(stBufferUnicode(u))
-                strBufferMJNumber = strBufferMJNumber & stMJNumber(u) & " "
                 stUCS(u) = UCSToString6(stBufferUnicode(u))
-                strUnicodeBufferText = strUnicodeBufferText & stUCS(u)
             Next
             frmUnicodeGaiji.tb2.Text = strBufferUnicode
             Dim nUserGaijiSpaceStart As Integer = Convert.ToInt32("E000", 16)
@@ -1923,7 +1844,6 @@ Public Class Form1
             Dim stGaiji As String() = {}
             ReDim stGaiji(c)
             Dim strBufferUnicode As String = ""
-            Dim strBufferMJNumber As String = ""
 
             UnicodeEnumerator.Reset()
             Dim intcnt As Integer = 0
@@ -1954,14 +1874,10 @@ Public Class Form1
                 count += 1
             Next
 
-            Dim strUnicodeBufferText As String = ""
-
             For u As Integer = 0 To count - 1
                 strBufferUnicode = strBufferUnicode & stBufferUnicode(u) & " "
                 stMJNumber(u) = MJNumberCheck(stBufferUnicode(u))
-                strBufferMJNumber = strBufferMJNumber & stMJNumber(u) & " "
                 stUCS(u) = UCSToString6(stBufferUnicode(u))
-                strUnicodeBufferText = strUnicodeBufferText & stUCS(u)
             Next
             frmUnicodeGaiji.tb2.Text = strBufferUnicode
             Dim nUserGaijiSpaceStart As Integer = Convert.ToInt32("E000", 16)
