@@ -1270,28 +1270,28 @@ Public Class Form1
             Dim stBufferLen = strBuffer.Length
             '文字（ハンカクカナ）をバイト配列に変換する(.NETではUTF-16で表現)
             Dim encShiftJIS As System.Text.Encoding = System.Text.Encoding.GetEncoding(932)
-            Dim bytesText As String = ""
+            Dim strCharacter As String = ""
             Dim bytesShiftJIS As Byte() = New Byte() {}
             Dim strUnicodeText As String() = {}
             ReDim strUnicodeText(stBufferLen)
-            Dim strSurrogateText As String() = {}
-            ReDim strSurrogateText(stBufferLen)
-            Dim strShiftJISCode As String() = {}
-            ReDim strShiftJISCode(stBufferLen)
+            Dim strShiftJISHex As String() = {}
+            ReDim strShiftJISHex(stBufferLen)
+            Dim strMJNumberText As String() = {}
+            ReDim strMJNumberText(stBufferLen)
             Dim stBuffer As String = ""
 
             For i = 0 To stBufferLen - 1
-                bytesText = strBuffer.Substring(i, 1)
-                bytesShiftJIS = encShiftJIS.GetBytes(bytesText)
+                strCharacter = strBuffer.Substring(i, 1)
+                bytesShiftJIS = encShiftJIS.GetBytes(strCharacter)
                 Dim stBufferBytes As String = ""
                 For j = 0 To bytesShiftJIS.Length - 1
                     Dim strHex As String = "00" & Convert.ToString(bytesShiftJIS(j), 16).ToUpper
                     strHex = strHex.Substring(strHex.Length - 2, 2)
                     stBufferBytes = stBufferBytes & strHex
                 Next
-                strUnicodeText(i) = bytesText
-                strSurrogateText(i) = stBufferBytes
-                stBuffer = stBuffer & strSurrogateText(i) & " "
+                strUnicodeText(i) = strCharacter
+                strShiftJISHex(i) = stBufferBytes
+                stBuffer = stBuffer & strShiftJISHex(i) & " "
             Next
             frmShiftJISGaiji.tb2.Text = stBuffer
 
@@ -1301,15 +1301,15 @@ Public Class Form1
             Dim strTempGaiji As String = ""
             Dim count As Integer = 0
             For i = 0 To stBufferLen - 1
-                If strSurrogateText(i) = "3F" Then
-                    strShiftJISCode(count) = ShiftJISToString(strSurrogateText(i))
-                ElseIf Convert.ToInt32(strSurrogateText(i), 16) >= nShiftJISGaijiStart And
-                    Convert.ToInt32(strSurrogateText(i), 16) <= nShiftJISGaijiEnd Then
-                    strShiftJISCode(count) = ShiftJIS2MJNumber(strSurrogateText(i))
+                If strShiftJISHex(i) = "3F" Then
+                    strMJNumberText(count) = ShiftJISToString(strShiftJISHex(i))
+                ElseIf Convert.ToInt32(strShiftJISHex(i), 16) >= nShiftJISGaijiStart And
+                    Convert.ToInt32(strShiftJISHex(i), 16) <= nShiftJISGaijiEnd Then
+                    strMJNumberText(count) = ShiftJIS2MJNumber(strShiftJISHex(i))
                 Else
-                    strShiftJISCode(count) = strUnicodeText(i)
+                    strMJNumberText(count) = strUnicodeText(i)
                 End If
-                strTempGaiji = strTempGaiji & strShiftJISCode(count)
+                strTempGaiji = strTempGaiji & strMJNumberText(count)
                 count += 1
             Next
 
@@ -1348,28 +1348,28 @@ Public Class Form1
             Dim stBufferLen = strBuffer.Length
             '文字（ハンカクカナ）をバイト配列に変換する(.NETではUTF-16で表現)
             Dim encShiftJIS As System.Text.Encoding = System.Text.Encoding.GetEncoding(932)
-            Dim bytesText As String = ""
+            Dim strCharacter As String = ""
             Dim bytesShiftJIS As Byte() = New Byte() {}
             Dim strUnicodeText As String() = {}
             ReDim strUnicodeText(stBufferLen)
-            Dim strSurrogateText As String() = {}
-            ReDim strSurrogateText(stBufferLen)
-            Dim strShiftJISCode As String() = {}
-            ReDim strShiftJISCode(stBufferLen)
+            Dim strShiftJISHex As String() = {}
+            ReDim strShiftJISHex(stBufferLen)
+            Dim strMJNumberText As String() = {}
+            ReDim strMJNumberText(stBufferLen)
             Dim stBuffer As String = ""
 
             For i = 0 To stBufferLen - 1
-                bytesText = strBuffer.Substring(i, 1)
-                bytesShiftJIS = encShiftJIS.GetBytes(bytesText)
+                strCharacter = strBuffer.Substring(i, 1)
+                bytesShiftJIS = encShiftJIS.GetBytes(strCharacter)
                 Dim stBufferBytes As String = ""
                 For j = 0 To bytesShiftJIS.Length - 1
                     Dim strHex As String = "00" & Convert.ToString(bytesShiftJIS(j), 16).ToUpper
                     strHex = strHex.Substring(strHex.Length - 2, 2)
                     stBufferBytes = stBufferBytes & strHex
                 Next
-                strUnicodeText(i) = bytesText
-                strSurrogateText(i) = stBufferBytes
-                stBuffer = stBuffer & strSurrogateText(i) & " "
+                strUnicodeText(i) = strCharacter
+                strShiftJISHex(i) = stBufferBytes
+                stBuffer = stBuffer & strShiftJISHex(i) & " "
             Next
             frmShiftJISGaiji.tb2.Text = stBuffer
 
@@ -1378,22 +1378,22 @@ Public Class Form1
 
             Dim strTempGaiji As String = ""
             For i = 0 To stBufferLen - 1
-                If strSurrogateText(i) = "3F" Then
-                    strShiftJISCode(i) = ShiftJISToString(strSurrogateText(i))
-                ElseIf Convert.ToInt32(strSurrogateText(i), 16) >= nShiftJISGaijiStart And
-                    Convert.ToInt32(strSurrogateText(i), 16) <= nShiftJISGaijiEnd Then
-                    Dim str() As String = ShiftJIS2MJNumberUCS(strSurrogateText(i)).Split("$"c)
+                If strShiftJISHex(i) = "3F" Then
+                    strMJNumberText(i) = ShiftJISToString(strShiftJISHex(i))
+                ElseIf Convert.ToInt32(strShiftJISHex(i), 16) >= nShiftJISGaijiStart And
+                    Convert.ToInt32(strShiftJISHex(i), 16) <= nShiftJISGaijiEnd Then
+                    Dim str() As String = ShiftJIS2MJNumberUCS(strShiftJISHex(i)).Split("$"c)
                     Dim stCharacter As String = ""
                     If str(0) = "MJ999999" Then
                         stCharacter = UCSToString6(str(1))
                     Else
                         stCharacter = str(0)
                     End If
-                    strShiftJISCode(i) = stCharacter
+                    strMJNumberText(i) = stCharacter
                 Else
-                    strShiftJISCode(i) = strUnicodeText(i)
+                    strMJNumberText(i) = strUnicodeText(i)
                 End If
-                strTempGaiji = strTempGaiji & strShiftJISCode(i)
+                strTempGaiji = strTempGaiji & strMJNumberText(i)
             Next
 
             frmShiftJISGaiji.tb3.Text = strTempGaiji
